@@ -67,6 +67,6 @@ Public Class FrmBeatles
         MsgBox(SongAlbumCode(lstSongs.SelectedIndex))
         ' IndexOf gives -1 when no album has this code.
         Dim III As Object = Array.IndexOf(AlbumCode, SongAlbumCode(lstSongs.SelectedIndex))
-        picAlbum.Image = Image.FromFile(MyLocation & "\" & AlbumImage(CInt(III)))
+        picAlbum.Image = Image.FromFile(IO.Path.Combine(MyLocation, AlbumImage(CInt(III))))
     End Sub
 End Class
