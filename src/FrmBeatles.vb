@@ -19,9 +19,9 @@ Public Class FrmBeatles
             MsgBox("Problem reader album file.")
             Exit Sub
         End Try
-        ' Splitting on carriage return leaves each later line's line feed at its start; Trim
-        ' removes it.
-        Dim AlbumLines() As String = MyData.Split(Chr(13))
+        ' TrimEnd drops a line break after the last line. Splitting on carriage return leaves each
+        ' later line's line feed at its start; Trim removes it.
+        Dim AlbumLines() As String = MyData.TrimEnd.Split(Chr(13))
         'get rid of extraneous characters and copy data into array
         Dim I As Integer
         ReDim AlbumCode(AlbumLines.Length - 1)
@@ -46,7 +46,7 @@ Public Class FrmBeatles
             MsgBox("Problem reader album file.")
             Exit Sub
         End Try
-        Dim SongLines() As String = MyData.Split(Chr(13))
+        Dim SongLines() As String = MyData.TrimEnd.Split(Chr(13))
         'get rid of extraneous characters and copy data into array
         Dim II As Integer
         ReDim Song(SongLines.Length - 1)
@@ -65,8 +65,8 @@ Public Class FrmBeatles
 
     Private Sub lstSongs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstSongs.SelectedIndexChanged
         MsgBox(SongAlbumCode(lstSongs.SelectedIndex))
-        ' IndexOf gives -1 when no album has this code.
+        ' IndexOf gives -1 when no album has this code; then no image shows.
         Dim III As Object = Array.IndexOf(AlbumCode, SongAlbumCode(lstSongs.SelectedIndex))
-        picAlbum.Image = Image.FromFile(IO.Path.Combine(MyLocation, AlbumImage(CInt(III))))
+        picAlbum.Image = If(CInt(III) < 0, Nothing, Image.FromFile(IO.Path.Combine(MyLocation, AlbumImage(CInt(III)))))
     End Sub
 End Class
