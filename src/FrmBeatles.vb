@@ -66,7 +66,7 @@ Public Class FrmBeatles
     Private Sub lstSongs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstSongs.SelectedIndexChanged
         MsgBox(SongAlbumCode(lstSongs.SelectedIndex))
         ' IndexOf gives -1 when no album has this code; then no image shows.
-        Dim III As Object = Array.IndexOf(AlbumCode, SongAlbumCode(lstSongs.SelectedIndex))
-        picAlbum.Image = If(CInt(III) < 0, Nothing, Image.FromFile(IO.Path.Combine(MyLocation, AlbumImage(CInt(III)))))
+        Dim AlbumIndex As Integer = Array.IndexOf(AlbumCode, SongAlbumCode(lstSongs.SelectedIndex))
+        picAlbum.Image = If(AlbumIndex < 0, Nothing, Image.FromFile(IO.Path.Combine(MyLocation, AlbumImage(AlbumIndex))))
     End Sub
 End Class
