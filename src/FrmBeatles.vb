@@ -21,7 +21,7 @@ Public Class FrmBeatles
         End Try
         ' TrimEnd drops a line break after the last line. Splitting on carriage return leaves each
         ' later line's line feed at its start; Trim removes it.
-        Dim AlbumLines() As String = MyData.TrimEnd.Split(Chr(13))
+        Dim AlbumLines() As String = MyData.TrimEnd.Split(vbCr)
         'get rid of extraneous characters and copy data into array
         Dim I As Integer
         ReDim AlbumCode(AlbumLines.Length - 1)
@@ -46,7 +46,7 @@ Public Class FrmBeatles
             MsgBox("Problem reader album file.")
             Exit Sub
         End Try
-        Dim SongLines() As String = MyData.TrimEnd.Split(Chr(13))
+        Dim SongLines() As String = MyData.TrimEnd.Split(vbCr)
         'get rid of extraneous characters and copy data into array
         Dim II As Integer
         ReDim Song(SongLines.Length - 1)
